@@ -1,7 +1,7 @@
 Public Class Form3
     Dim level As Graphics
     Friend camerax As Single = -50
-    Friend cameray As Single = 20
+    Friend cameray As Single = 0
     Friend cameraz As Single = -50
     ''' <summary>
     ''' 0 = X,Z top view, 1 = X,Y front view, 2 = Z,Y side view, matching the radio buttons.
@@ -38,7 +38,7 @@ Public Class Form3
                         ' Screen position is (world - camera) * 4 minus half the icon size, so the
                         ' camera value is the panel's top-left corner, not its centre. Example: X
                         ' = 10, camerax = -50, icon 32 wide gives (10 + 50) * 4 - 16 = 224 px.
-                        level.DrawImage(img, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Height / 2, img.Width, img.Height)
+                        level.DrawImage(img, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2!, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Height / 2!, img.Width, img.Height)
                         If (Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "dash hoop" Or Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "rocket" Or Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "closed rocket pad") Then
                             ' For these launcher types, Miscellaneous1, 2 and 3 are used as the
                             ' target X, Y and Z. Each view draws the line to the two of them that
@@ -48,14 +48,14 @@ Public Class Form3
                         ' The selection outline uses the same box as the icon. It relies on the
                         ' combo box index matching the file's object index.
                         If i = Form1.ComboBox1.SelectedIndex Then
-                            level.DrawRectangle(Pens.Yellow, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Height / 2, img.Width, img.Height)
+                            level.DrawRectangle(Pens.Yellow, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2!, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Height / 2!, img.Width, img.Height)
                         End If
                     End If
                 Case 1
                     If Form1.file.GetObject(i).ZPosition < cameraz + clipdist.Value And Form1.file.GetObject(i).ZPosition > cameraz - clipdist.Value Then
                         ' Y is negated so a larger Y draws higher up. The camera Y is therefore
                         ' the top edge: an object 50 units below cameray lands at 200 px.
-                        level.DrawImage(img, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2, img.Width, img.Height)
+                        level.DrawImage(img, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2!, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2!, img.Width, img.Height)
                         If (Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "dash hoop" Or Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "rocket" Or Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "closed rocket pad") Then
                             level.DrawLine(Pens.Green, CInt((Form1.file.GetObject(i).XPosition - camerax) * 4), -CInt((Form1.file.GetObject(i).YPosition - cameray) * 4), CInt((Form1.file.GetObject(i).Miscellaneous1 - camerax) * 4), -CInt((Form1.file.GetObject(i).Miscellaneous2 - cameray) * 4))
                         End If
@@ -65,12 +65,12 @@ Public Class Form3
                             level.DrawLine(Pens.Green, CInt((Form1.file.GetObject(i).XPosition - camerax) * 4), -CInt((Form1.file.GetObject(i).YPosition - cameray) * 4), CInt((Form1.file.GetObject(i).XPosition - camerax) * 4), -CInt((Form1.file.GetObject(i).YPosition + Form1.file.GetObject(i).Miscellaneous1 - cameray) * 4))
                         End If
                         If i = Form1.ComboBox1.SelectedIndex Then
-                            level.DrawRectangle(Pens.Yellow, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2, img.Width, img.Height)
+                            level.DrawRectangle(Pens.Yellow, (Form1.file.GetObject(i).XPosition - camerax) * 4 - img.Width / 2!, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2!, img.Width, img.Height)
                         End If
                     End If
                 Case 2
                     If Form1.file.GetObject(i).XPosition < camerax + clipdist.Value And Form1.file.GetObject(i).XPosition > camerax - clipdist.Value Then
-                        level.DrawImage(img, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Width / 2, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2, img.Width, img.Height)
+                        level.DrawImage(img, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Width / 2!, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2!, img.Width, img.Height)
                         If (Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "dash hoop" Or Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "rocket" Or Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).GetValue("Name").Value.ToLower = "closed rocket pad") Then
                             level.DrawLine(Pens.Green, CInt((Form1.file.GetObject(i).ZPosition - cameraz) * 4), -CInt((Form1.file.GetObject(i).YPosition - cameray) * 4), CInt((Form1.file.GetObject(i).Miscellaneous3 - cameraz) * 4), -CInt((Form1.file.GetObject(i).Miscellaneous2 - cameray) * 4))
                         End If
@@ -78,7 +78,7 @@ Public Class Form3
                             level.DrawLine(Pens.Green, CInt((Form1.file.GetObject(i).ZPosition - cameraz) * 4), -CInt((Form1.file.GetObject(i).YPosition - cameray) * 4), CInt((Form1.file.GetObject(i).ZPosition - cameraz) * 4), -CInt((Form1.file.GetObject(i).YPosition + Form1.file.GetObject(i).Miscellaneous1 - cameray) * 4))
                         End If
                         If i = Form1.ComboBox1.SelectedIndex Then
-                            level.DrawRectangle(Pens.Yellow, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Width / 2, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2, img.Width, img.Height)
+                            level.DrawRectangle(Pens.Yellow, (Form1.file.GetObject(i).ZPosition - cameraz) * 4 - img.Width / 2!, -((Form1.file.GetObject(i).YPosition - cameray) * 4) - img.Height / 2!, img.Width, img.Height)
                         End If
                     End If
             End Select

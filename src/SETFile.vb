@@ -43,7 +43,7 @@ Public Class SETFile
     Public Sub Save(ByVal filename As String)
         ' The layout must match the loader: a 32-byte header slot, then one 32-byte slot per
         ' object.
-        Dim bytes((objs.Count + 1) * 32) As Byte
+        Dim bytes((objs.Count + 1) * 32 - 1) As Byte
         ' The count fills the first 4 bytes of the header and the rest of the header stays zero.
         ' The loader reads those 4 bytes back as a UInt32.
         BitConverter.GetBytes(objs.Count).CopyTo(bytes, 0)
