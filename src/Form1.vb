@@ -87,7 +87,13 @@ Public Class Form1
     End Sub
 
     Private Sub ImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportToolStripMenuItem.Click
-        If OpenFileDialog2.ShowDialog() = DialogResult.OK Then ImportFile(OpenFileDialog2.FileName)
+        If OpenFileDialog2.ShowDialog() <> DialogResult.OK Then Exit Sub
+        ' A value that doesn't fit its field throws in SETFile.[Object]'s constructor.
+        Try
+            ImportFile(OpenFileDialog2.FileName)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -111,7 +117,10 @@ Public Class Form1
     End Sub
 
     Private Sub TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged, TextBox2.TextChanged, TextBox3.TextChanged, TextBox4.TextChanged, TextBox5.TextChanged, TextBox6.TextChanged, TextBox7.TextChanged, TextBox8.TextChanged, TextBox9.TextChanged, TextBox10.TextChanged, TextBox11.TextChanged
-        If filling = True Or ComboBox1.SelectedIndex = -1 Then Exit Sub
+        If filling = True Or ComboBox1.SelectedIndex = -1 Then
+            sender.BackColor = Color.White
+            Exit Sub
+        End If
         Dim obj As SETFile.[Object] = file.GetObject(ComboBox1.SelectedIndex)
         ' Text that is no value of the field's type only turns the box salmon, and the object keeps
         ' its last valid value, as Form3's camera boxes do.

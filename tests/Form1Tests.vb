@@ -68,6 +68,9 @@ Public Class Form1Tests
         Assert.Equal(Color.Salmon, form.TextBox6.BackColor)
         Assert.Equal(0, form.file.GetObject(0).XRotation)
         Assert.Equal(10.0!, form.file.GetObject(0).XPosition)
+        form.ComboBox1.SelectedIndex = 1
+        Assert.Equal(Color.White, form.TextBox3.BackColor)
+        form.ComboBox1.SelectedIndex = 0
         form.TextBox6.Text = "11"
         Assert.Equal(Color.White, form.TextBox6.BackColor)
         Assert.Equal(11.0!, form.file.GetObject(0).XPosition)
