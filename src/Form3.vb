@@ -82,6 +82,8 @@ Public Class Form3
                         End If
                     End If
             End Select
+            ' An icon loaded from its file holds the file and GDI memory until it is disposed.
+            If Form1.GetItemProperties(Form1.file.GetObject(i).ObjectType).ValueExists("Image") Then img.Dispose()
         Next
         drawing = False
     End Sub
