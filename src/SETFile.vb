@@ -104,17 +104,17 @@ Public Class SETFile
         Public Sub New(ByVal Group As Rat234.IniFile.Group)
             ' Each key gets "0" as its default. Text that doesn't convert, or doesn't fit the
             ' field's type (such as ObjType=300), throws here.
-            objtype = CByte(Group.GetValueOrDefault("ObjType", CStr(0)))
-            unused = CByte(Group.GetValueOrDefault("Unused", CStr(0)))
-            xrot = CUShort(Group.GetValueOrDefault("XRot", CStr(0)))
-            yrot = CUShort(Group.GetValueOrDefault("YRot", CStr(0)))
-            zrot = CUShort(Group.GetValueOrDefault("ZRot", CStr(0)))
-            xpos = CSng(Group.GetValueOrDefault("XPos", CStr(0)))
-            ypos = CSng(Group.GetValueOrDefault("YPos", CStr(0)))
-            zpos = CSng(Group.GetValueOrDefault("ZPos", CStr(0)))
-            misc1 = CSng(Group.GetValueOrDefault("Misc1", CStr(0)))
-            misc2 = CSng(Group.GetValueOrDefault("Misc2", CStr(0)))
-            misc3 = CSng(Group.GetValueOrDefault("Misc3", CStr(0)))
+            objtype = CByte(Group.GetValueOrDefault("ObjType", "0"))
+            unused = CByte(Group.GetValueOrDefault("Unused", "0"))
+            xrot = CUShort(Group.GetValueOrDefault("XRot", "0"))
+            yrot = CUShort(Group.GetValueOrDefault("YRot", "0"))
+            zrot = CUShort(Group.GetValueOrDefault("ZRot", "0"))
+            xpos = CSng(Group.GetValueOrDefault("XPos", "0"))
+            ypos = CSng(Group.GetValueOrDefault("YPos", "0"))
+            zpos = CSng(Group.GetValueOrDefault("ZPos", "0"))
+            misc1 = CSng(Group.GetValueOrDefault("Misc1", "0"))
+            misc2 = CSng(Group.GetValueOrDefault("Misc2", "0"))
+            misc3 = CSng(Group.GetValueOrDefault("Misc3", "0"))
         End Sub
 
         Public Property ObjectType() As Byte
